@@ -40,6 +40,7 @@ Public Interface ILEDControl
     Property Location As System.Drawing.Point
     Property X As Integer
     Property Y As Integer
+    ReadOnly Property LED As ILED
 End Interface
 ''' <summary>
 ''' The presenter adds LED controls to LEDContainer and channel nodes to Kanalliste.

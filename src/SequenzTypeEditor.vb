@@ -7,9 +7,9 @@ Public Class SequenzTypeEditor
     Dim service As Windows.Forms.Design.IWindowsFormsEditorService
 
     ''' <summary>
-    ''' The edited text is written straight onto the Kanal instance. The original value is returned
-    ''' unchanged. context.Instance must be a Kanal, or CType throws. A cancelled dialog leaves the
-    ''' sequence as it was.
+    ''' The edited text is written straight onto the Kanal instance and returned. context.Instance
+    ''' must be a Kanal, or CType throws. A cancelled dialog returns the value it was given and leaves
+    ''' the sequence as it was.
     ''' </summary>
     Public Overloads Overrides Function EditValue(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal provider As System.IServiceProvider, ByVal value As Object) As Object
         If Not context Is Nothing AndAlso Not context.Instance Is Nothing AndAlso Not provider Is Nothing Then
@@ -19,6 +19,7 @@ Public Class SequenzTypeEditor
                 Dim s As String = okan.Blinksequenz
                 If frmBlinksequenz.Execute(s) Then
                     okan.Blinksequenz = s
+                    value = s
                 End If
 
 

@@ -59,7 +59,7 @@ Public Class ctlLED
     End Sub
 
     Private WithEvents _LED As LED
-    Public ReadOnly Property LED() As ILED
+    Public ReadOnly Property LED() As ILED Implements ILEDControl.LED
         Get
             Return _LED
         End Get

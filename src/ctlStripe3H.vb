@@ -56,7 +56,7 @@ Public Class ctlStripe3H
         ZeichneLED()
     End Sub
     Public Sub New()
-        Me.New(New LED(LED.enmLEDTyp.Stripe3H.ToString))
+        Me.New(New LED(LEDSimulator.LED.enmLEDTyp.Stripe3H.ToString))
     End Sub
 
 #End Region
@@ -108,7 +108,7 @@ Public Class ctlStripe3H
         _RC = New ResizeControl(Me, Me.ParentForm)
     End Sub
 
-    Public ReadOnly Property LED() As LED
+    Public ReadOnly Property LED() As ILED Implements ILEDControl.LED
         Get
             Return _LED
         End Get

@@ -53,7 +53,7 @@ Public Class ctlStripe3V
         ZeichneLED()
     End Sub
     Public Sub New()
-        Me.New(New LED(LED.enmLEDTyp.Stripe3V.ToString))
+        Me.New(New LED(LEDSimulator.LED.enmLEDTyp.Stripe3V.ToString))
     End Sub
 #End Region
 
@@ -104,7 +104,7 @@ Public Class ctlStripe3V
     End Sub
 
 
-    ReadOnly Property LED() As LED
+    ReadOnly Property LED() As ILED Implements ILEDControl.LED
         Get
             Return _LED
         End Get

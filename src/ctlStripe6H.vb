@@ -57,7 +57,7 @@ Public Class ctlStripe6H
         ZeichneLED()
     End Sub
     Public Sub New()
-        Me.New(New LED(LED.enmLEDTyp.Stripe6H.ToString))
+        Me.New(New LED(LEDSimulator.LED.enmLEDTyp.Stripe6H.ToString))
     End Sub
 
 #End Region
@@ -110,7 +110,7 @@ Public Class ctlStripe6H
         _RC = New ResizeControl(Me, Me.ParentForm)
     End Sub
 
-    Public ReadOnly Property LED() As LED
+    Public ReadOnly Property LED() As ILED Implements ILEDControl.LED
         Get
             Return _LED
         End Get

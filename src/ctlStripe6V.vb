@@ -54,7 +54,7 @@ Public Class ctlStripe6V
         ZeichneLED()
     End Sub
     Public Sub New()
-        Me.New(New LED(LED.enmLEDTyp.Stripe6V.ToString))
+        Me.New(New LED(LEDSimulator.LED.enmLEDTyp.Stripe6V.ToString))
     End Sub
 
 #End Region
@@ -108,7 +108,7 @@ Public Class ctlStripe6V
         _RC = New ResizeControl(Me, Me.ParentForm)
     End Sub
 
-    ReadOnly Property LED() As LED
+    ReadOnly Property LED() As ILED Implements ILEDControl.LED
         Get
             Return _LED
         End Get

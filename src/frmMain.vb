@@ -29,6 +29,7 @@ Public Class frmMain
             ' calls below.
             _presenter = New presenter(Me)
             _presenter.DisplayBackground()
+            _presenter.CreateTestprogramm()
             _presenter.DisplayTreeView()
 
 
