@@ -37,7 +37,7 @@ Public Class presenter
         _Sequenzer.Load(sFile)
         Dim oFile As System.IO.FileInfo = New System.IO.FileInfo(sFile)
         ' For example, "Show.xml" gives the program name "Show".
-        _view.Programmname = oFile.Name.Replace(oFile.Extension, "")
+        _view.Programmname = IO.Path.GetFileNameWithoutExtension(oFile.Name)
     End Sub
     Public Sub SaveProject(ByVal sFile As String)
         _Sequenzer.Repository.SaveAs(_Sequenzer.Kanäle, sFile)

@@ -11,6 +11,7 @@ Public Class Repository
     End Sub
 
     Public Sub Load(ByVal sFile As String)
+        _DS = New dsProjekt
         _DS.ReadXml(sFile)
     End Sub
     ''' <summary>

@@ -97,9 +97,13 @@ Public Class ctlLED
 
 
             oGraphic.Dispose()
+            oBrush.Dispose()
             ' Uses CreateGraphics rather than the Paint arguments, so the same routine also serves
             ' the LED state events outside Paint.
-            Me.CreateGraphics.DrawImage(oBild, 0, 0)
+            oGraphic = Me.CreateGraphics
+            oGraphic.DrawImage(oBild, 0, 0)
+            oGraphic.Dispose()
+            oBild.Dispose()
             Application.DoEvents()
         Catch ex As Exception
 

@@ -85,8 +85,12 @@ Public Class ctlStripe3V
             oGraphic.FillEllipse(oBrush, 1, 17, 8, 8)
             oGraphic.FillEllipse(oBrush, 1, 33, 8, 8)
             oGraphic.Dispose()
+            oBrush.Dispose()
             ' Drawing through CreateGraphics lets state events repaint outside Paint.
-            Me.CreateGraphics.DrawImage(oBild, 0, 0)
+            oGraphic = Me.CreateGraphics
+            oGraphic.DrawImage(oBild, 0, 0)
+            oGraphic.Dispose()
+            oBild.Dispose()
             Application.DoEvents()
         Catch ex As Exception
 

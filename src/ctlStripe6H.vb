@@ -94,8 +94,12 @@ Public Class ctlStripe6H
             oGraphic.FillEllipse(oBrush, 81, 1, 8, 8)
 
             oGraphic.Dispose()
+            oBrush.Dispose()
             ' CreateGraphics lets the LED events redraw outside a Paint call.
-            Me.CreateGraphics.DrawImage(oBild, 0, 0)
+            oGraphic = Me.CreateGraphics
+            oGraphic.DrawImage(oBild, 0, 0)
+            oGraphic.Dispose()
+            oBild.Dispose()
             Application.DoEvents()
         Catch ex As Exception
 

@@ -90,8 +90,12 @@ Public Class ctlStripe6V
             oGraphic.FillEllipse(oBrush, 1, 81, 8, 8)
 
             oGraphic.Dispose()
+            oBrush.Dispose()
             ' CreateGraphics allows state events to repaint outside Paint.
-            Me.CreateGraphics.DrawImage(oBild, 0, 0)
+            oGraphic = Me.CreateGraphics
+            oGraphic.DrawImage(oBild, 0, 0)
+            oGraphic.Dispose()
+            oBild.Dispose()
             Application.DoEvents()
         Catch ex As Exception
 

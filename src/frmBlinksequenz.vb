@@ -13,6 +13,7 @@ Public Class frmBlinksequenz
         If bRet Then
             sBlinksequenz = oForm.Blinksequenz
         End If
+        oForm.Dispose()
         oForm = Nothing
         Return bRet
     End Function

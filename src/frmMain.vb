@@ -272,6 +272,7 @@ Public Class frmMain
             frm.txtCode.Text = sCode
             ' Modal, so this call returns only after the code window is closed.
             frm.ShowDialog(Me)
+            frm.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try

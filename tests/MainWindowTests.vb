@@ -144,6 +144,19 @@ Public Class MainWindowTests
             Assert.Equal(oSaved, Describe(frm))
             Assert.Equal("Gespeichert", frm.Programmname)
             Assert.Equal(12, frm.Panel1.Controls.Count)
+
+            frm.tbNew.PerformClick()
+            Dim sOhneEndung As String = IO.Path.Combine(IO.Path.GetTempPath(), "OhneEndung")
+            PresenterOf(frm).SaveProject(sOhneEndung)
+            PresenterOf(frm).LoadProject(sOhneEndung)
+            Assert.Equal("OhneEndung", frm.Programmname)
+
+            ' A second load on the same sequencer holds only the second file's project.
+            Dim oSequenzer As New Sequenzer
+            oSequenzer.Load(sFile)
+            oSequenzer.Load(sOhneEndung)
+            Assert.Equal(10, oSequenzer.Kanäle.Count)
+            Assert.All(oSequenzer.Kanäle, Sub(k) Assert.Empty(k.LEDs))
         End Using
     End Sub
 
