@@ -2,7 +2,7 @@
 ''' Connects the main view to the sequencer: builds the channel tree and LED controls from the
 ''' sequencer's channels and runs one playback thread per channel.
 ''' </summary>
-Public Class presenter
+Public Class Presenter
     Private _view As IMainView
     Private _Sequenzer As Sequenzer
     Private _Repository As Repository

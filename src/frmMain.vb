@@ -8,7 +8,7 @@ Public Class frmMain
     ''' <summary>
     ''' Created in Form1_Load and Nothing until then.
     ''' </summary>
-    Dim _presenter As presenter
+    Dim _presenter As Presenter
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -27,7 +27,7 @@ Public Class frmMain
         Try
             ' The presenter gets this form as its view, so it has to exist before the Display
             ' calls below.
-            _presenter = New presenter(Me)
+            _presenter = New Presenter(Me)
             _presenter.DisplayBackground()
             _presenter.CreateTestprogramm()
             _presenter.DisplayTreeView()

@@ -17,8 +17,8 @@ Public Module TestHelper
     ''' <summary>
     ''' The presenter the window made, for the calls a file dialog would make.
     ''' </summary>
-    Public Function PresenterOf(ByVal frm As frmMain) As presenter
-        Return CType(GetType(frmMain).GetField("_presenter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), presenter)
+    Public Function PresenterOf(ByVal frm As frmMain) As Presenter
+        Return CType(GetType(frmMain).GetField("_presenter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), Presenter)
     End Function
 
     Public Function KanalOf(ByVal frm As frmMain, ByVal iIndex As Integer) As IKanal
