@@ -170,7 +170,7 @@ Public Class Presenter
     ''' then. Threads from an earlier start are not ended here; resetting the flag lets them
     ''' continue.
     ''' </summary>
-    Public Sub StartSquenzer()
+    Public Sub StartSequenzer()
         _Sequenzer.DeselectAllLEDs()
         _CancelThreads = False
         Dim oThread As System.Threading.Thread

@@ -45,7 +45,7 @@ Public Class frmMain
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
 
         Try
-            _presenter.StartSquenzer()
+            _presenter.StartSequenzer()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
