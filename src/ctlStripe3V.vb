@@ -96,7 +96,7 @@ Public Class ctlStripe3V
 
         End Try
     End Sub
-    Private Sub ctlLED_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub ctlStripe3V_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ZeichneLED()
     End Sub
 

@@ -105,7 +105,7 @@ Public Class ctlStripe6H
 
         End Try
     End Sub
-    Private Sub ctlLED_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub ctlStripe6H_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ZeichneLED()
     End Sub
 

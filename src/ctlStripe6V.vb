@@ -101,7 +101,7 @@ Public Class ctlStripe6V
 
         End Try
     End Sub
-    Private Sub ctlLED_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub ctlStripe6V_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ZeichneLED()
     End Sub
 

@@ -34,7 +34,7 @@ Public Class frmBlinksequenz
     ''' <summary>
     ''' btnOK has no DialogResult of its own, so OK is set here before closing.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -42,7 +42,7 @@ Public Class frmBlinksequenz
     ''' <summary>
     ''' Escape also ends the dialog with Cancel, because btnCancel is the form's CancelButton.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub

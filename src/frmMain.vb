@@ -6,11 +6,11 @@ Public Class frmMain
     Implements IMainView
 
     ''' <summary>
-    ''' Created in Form1_Load and Nothing until then.
+    ''' Created in frmMain_Load and Nothing until then.
     ''' </summary>
     Dim _presenter As Presenter
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Stops the preview when the window closes. An error here is only shown and does not
             ' cancel the close, because e.Cancel is never set.
@@ -23,7 +23,7 @@ Public Class frmMain
     End Sub
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' The presenter gets this form as its view, so it has to exist before the Display
             ' calls below.
