@@ -147,7 +147,7 @@ Public Class ctlLED
         End Set
     End Property
 
-    Private Property X1() As Integer Implements ILEDControl.X
+    Private Property X() As Integer Implements ILEDControl.X
         Get
             Return Me.Left
         End Get
@@ -156,7 +156,7 @@ Public Class ctlLED
         End Set
     End Property
 
-    Private Property Y1() As Integer Implements ILEDControl.Y
+    Private Property Y() As Integer Implements ILEDControl.Y
         Get
             Return Me.Top
         End Get

@@ -135,7 +135,7 @@ Public Class ctlStripe3V
         End Set
     End Property
 
-    Private Property X1() As Integer Implements ILEDControl.X
+    Private Property X() As Integer Implements ILEDControl.X
         Get
             Return Me.Left
         End Get
@@ -144,7 +144,7 @@ Public Class ctlStripe3V
         End Set
     End Property
 
-    Private Property Y1() As Integer Implements ILEDControl.Y
+    Private Property Y() As Integer Implements ILEDControl.Y
         Get
             Return Me.Top
         End Get
