@@ -17,9 +17,6 @@ Public Class Presenter
 
     Sub New(ByVal oView As IMainView)
 
-        MyBase.New()
-
-
         _view = oView
         _Repository = New Repository
         ' NewProjekt creates the sequencer the same way; keep both constructions in step.
@@ -35,9 +32,8 @@ Public Class Presenter
     Public Sub LoadProject(ByVal sFile As String)
         NewProjekt()
         _Sequenzer.Load(sFile)
-        Dim oFile As System.IO.FileInfo = New System.IO.FileInfo(sFile)
         ' For example, "Show.xml" gives the program name "Show".
-        _view.Programmname = IO.Path.GetFileNameWithoutExtension(oFile.Name)
+        _view.Programmname = IO.Path.GetFileNameWithoutExtension(sFile)
     End Sub
     Public Sub SaveProject(ByVal sFile As String)
         _Sequenzer.Repository.SaveAs(_Sequenzer.Kanäle, sFile)
@@ -281,7 +277,7 @@ Public Class Presenter
         oLEDControl.X = CInt(_view.LEDContainerSize.Width / 2)
         oLEDControl.Y = CInt(_view.LEDContainerSize.Height / 2)
 
-        _view.SelectedKanalItem.Kanal.LEDs.Add(CType(oLEDControl.LED, ILED))
+        _view.SelectedKanalItem.Kanal.LEDs.Add(oLEDControl.LED)
         _view.LEDContainer.Add(oLEDControl)
         oLEDControl.MakeMoveable()
         FillLEDList(_view.SelectedKanalItem)
