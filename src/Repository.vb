@@ -55,11 +55,11 @@ Public Class Repository
             .LEDID = System.Guid.NewGuid.ToString
             ' These codes must stay in step with the reverse mapping in GetKanäle; a type
             ' matching none of them sets no code here.
-            If oLED.LEDTyp = LED.enmLEDTyp.Einzel.ToString Then .LEDTyp = 0
-            If oLED.LEDTyp = LED.enmLEDTyp.Stripe3H.ToString Then .LEDTyp = 1
-            If oLED.LEDTyp = LED.enmLEDTyp.Stripe3V.ToString Then .LEDTyp = 2
-            If oLED.LEDTyp = LED.enmLEDTyp.Stripe6H.ToString Then .LEDTyp = 3
-            If oLED.LEDTyp = LED.enmLEDTyp.Stripe6V.ToString Then .LEDTyp = 4
+            If oLED.LEDTyp = LED.enmLEDTyp.Einzel.ToString Then .LEDTyp = LED.enmLEDTyp.Einzel
+            If oLED.LEDTyp = LED.enmLEDTyp.Stripe3H.ToString Then .LEDTyp = LED.enmLEDTyp.Stripe3H
+            If oLED.LEDTyp = LED.enmLEDTyp.Stripe3V.ToString Then .LEDTyp = LED.enmLEDTyp.Stripe3V
+            If oLED.LEDTyp = LED.enmLEDTyp.Stripe6H.ToString Then .LEDTyp = LED.enmLEDTyp.Stripe6H
+            If oLED.LEDTyp = LED.enmLEDTyp.Stripe6V.ToString Then .LEDTyp = LED.enmLEDTyp.Stripe6V
             ' GetKanäle does not restore the position; it is read back separately through
             ' GetLEDLocation.
             .Left = oLED.Control.Location.X
@@ -88,11 +88,11 @@ Public Class Repository
                 If oLEDRow.Kanal = oKanal.Kanalnummer Then
                     ' An unknown code leaves the type empty when the LED is created.
                     sTyp = ""
-                    If oLEDRow.LEDTyp = 0 Then sTyp = LED.enmLEDTyp.Einzel.ToString
-                    If oLEDRow.LEDTyp = 1 Then sTyp = LED.enmLEDTyp.Stripe3H.ToString
-                    If oLEDRow.LEDTyp = 2 Then sTyp = LED.enmLEDTyp.Stripe3V.ToString
-                    If oLEDRow.LEDTyp = 3 Then sTyp = LED.enmLEDTyp.Stripe6H.ToString
-                    If oLEDRow.LEDTyp = 4 Then sTyp = LED.enmLEDTyp.Stripe6V.ToString
+                    If oLEDRow.LEDTyp = LED.enmLEDTyp.Einzel Then sTyp = LED.enmLEDTyp.Einzel.ToString
+                    If oLEDRow.LEDTyp = LED.enmLEDTyp.Stripe3H Then sTyp = LED.enmLEDTyp.Stripe3H.ToString
+                    If oLEDRow.LEDTyp = LED.enmLEDTyp.Stripe3V Then sTyp = LED.enmLEDTyp.Stripe3V.ToString
+                    If oLEDRow.LEDTyp = LED.enmLEDTyp.Stripe6H Then sTyp = LED.enmLEDTyp.Stripe6H.ToString
+                    If oLEDRow.LEDTyp = LED.enmLEDTyp.Stripe6V Then sTyp = LED.enmLEDTyp.Stripe6V.ToString
                     oLED = New LED(sTyp)
                     With oLED
                         .Dunkelfarbe = oConv.ConvertFromString(oLEDRow.DColor)
