@@ -29,8 +29,8 @@ Partial Class frmMain
         Me.tbOpen = New System.Windows.Forms.ToolStripButton
         Me.tbSave = New System.Windows.Forms.ToolStripButton
         Me.toolStripSeparator = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton
-        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton
+        Me.tbStart = New System.Windows.Forms.ToolStripButton
+        Me.tbStop = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel
         Me.txtProgrammName = New System.Windows.Forms.ToolStripTextBox
@@ -63,7 +63,7 @@ Partial Class frmMain
         '
         'ToolStrip1
         '
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbNew, Me.tbOpen, Me.tbSave, Me.toolStripSeparator, Me.ToolStripButton1, Me.ToolStripButton2, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.txtProgrammName, Me.tbExport})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbNew, Me.tbOpen, Me.tbSave, Me.toolStripSeparator, Me.tbStart, Me.tbStop, Me.ToolStripSeparator1, Me.ToolStripLabel1, Me.txtProgrammName, Me.tbExport})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.ToolStrip1.Size = New System.Drawing.Size(971, 25)
@@ -102,23 +102,23 @@ Partial Class frmMain
         Me.toolStripSeparator.Name = "toolStripSeparator"
         Me.toolStripSeparator.Size = New System.Drawing.Size(6, 25)
         '
-        'ToolStripButton1
+        'tbStart
         '
-        Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton1.Image = CType(resources.GetObject("ToolStripButton1.Image"), System.Drawing.Image)
-        Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton1.Name = "ToolStripButton1"
-        Me.ToolStripButton1.Size = New System.Drawing.Size(23, 22)
-        Me.ToolStripButton1.Text = "Start"
+        Me.tbStart.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tbStart.Image = CType(resources.GetObject("tbStart.Image"), System.Drawing.Image)
+        Me.tbStart.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tbStart.Name = "tbStart"
+        Me.tbStart.Size = New System.Drawing.Size(23, 22)
+        Me.tbStart.Text = "Start"
         '
-        'ToolStripButton2
+        'tbStop
         '
-        Me.ToolStripButton2.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton2.Image = CType(resources.GetObject("ToolStripButton2.Image"), System.Drawing.Image)
-        Me.ToolStripButton2.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton2.Name = "ToolStripButton2"
-        Me.ToolStripButton2.Size = New System.Drawing.Size(23, 22)
-        Me.ToolStripButton2.Text = "Stop"
+        Me.tbStop.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tbStop.Image = CType(resources.GetObject("tbStop.Image"), System.Drawing.Image)
+        Me.tbStop.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tbStop.Name = "tbStop"
+        Me.tbStop.Size = New System.Drawing.Size(23, 22)
+        Me.tbStop.Text = "Stop"
         '
         'ToolStripSeparator1
         '
@@ -295,8 +295,8 @@ Partial Class frmMain
 
     End Sub
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
-    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbStart As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tbStop As System.Windows.Forms.ToolStripButton
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents panNav As System.Windows.Forms.Panel
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer

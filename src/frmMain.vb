@@ -42,7 +42,7 @@ Public Class frmMain
         End Sub
 
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
+    Private Sub tbStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbStart.Click
 
         Try
             _presenter.StartSequenzer()
@@ -52,7 +52,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+    Private Sub tbStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbStop.Click
         Try
             _presenter.StopSequenzer()
         Catch ex As Exception

@@ -97,18 +97,18 @@ Public Class MainWindowTests
             oOther.An()
             oEmpty.An()
             Try
-                frm.ToolStripButton1.PerformClick()
+                frm.tbStart.PerformClick()
                 Wait(250)
                 Assert.All(oSequence.LEDs, Sub(l) Assert.True(l.Leuchtet))
                 Assert.All(oOther.LEDs, Sub(l) Assert.False(l.Leuchtet))
                 Assert.All(oEmpty.LEDs, Sub(l) Assert.True(l.Leuchtet))
                 Wait(500)
                 Assert.All(oSequence.LEDs, Sub(l) Assert.False(l.Leuchtet))
-                frm.ToolStripButton2.PerformClick()
+                frm.tbStop.PerformClick()
                 Wait(500)
                 Assert.All(oSequence.LEDs, Sub(l) Assert.False(l.Leuchtet))
             Finally
-                frm.ToolStripButton2.PerformClick()
+                frm.tbStop.PerformClick()
             End Try
         End Using
     End Sub
